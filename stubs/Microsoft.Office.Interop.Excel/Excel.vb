@@ -126,7 +126,16 @@ Public Class Range
 
     Public WriteOnly Property NumberFormat As Object
         Set(ByVal value As Object)
-            Area.Style.NumberFormat.Format = CStr(value)
+            ' The format of the whole sheet, or of whole columns, is kept once on the sheet or the columns,
+            ' not on each of their cells.
+            Dim Address As IXLRangeAddress = Area.RangeAddress
+            Dim Style As IXLStyle = Area.Style
+            If Area.IsEntireSheet() Then
+                Style = Area.Worksheet.Style
+            ElseIf Area.IsEntireColumn() Then
+                Style = Area.Worksheet.Columns(Address.FirstAddress.ColumnNumber, Address.LastAddress.ColumnNumber).Style
+            End If
+            Style.NumberFormat.Format = CStr(value)
         End Set
     End Property
 

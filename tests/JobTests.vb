@@ -1,0 +1,68 @@
+''' <summary>One test for each job that Form1 offers, driven through its controls.</summary>
+Public Class JobTests
+    <Fact>
+    Public Sub Start_ChecksEveryDetailBox()
+        Using Form As Form1 = OpenForm()
+            Assert.Equal("Free VCF to Excel xlsx Converter Version 2.1", Form.Text)
+            Assert.Equal({"Select VCF Files", "Select Details"}, Form.TabControl1.TabPages.Cast(Of TabPage)().Select(Function(Page) Page.Text))
+            Assert.All(Form.TabPage2.Controls.OfType(Of GroupBox)().SelectMany(Function(Group) Group.Controls.OfType(Of CheckBox)()),
+                       Sub(Box) Assert.True(Box.Checked, Box.Name))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SelectVcfFiles_TakesSeveralAndCancelClearsTheChoice()
+        Using Form As Form1 = OpenForm()
+            Dim Folder As String = NewFolder()
+            Dim First As String = Path.Combine(Folder, "a.vcf"), Second As String = Path.Combine(Folder, "b.vcf")
+            File.WriteAllText(First, "N:A")
+            File.WriteAllText(Second, "N:B")
+            Click(Form.Button1, Choose(First, Second))
+            Assert.Equal({First, Second}, Form.OpenFileDialog1.FileNames)
+
+            Click(Form.Button1, CancelDialog)
+            Click(Form.Button2)
+            Assert.Equal({"Please Select the Files first"}, Messages)
+            Assert.True(Form.Button1.Enabled AndAlso Form.Button2.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CreateExcelFile_WritesTheHeadersAndOneRowPerCard()
+        Using Form As Form1 = OpenForm()
+            Dim Sheet = Convert(Form,
+                "N:Doe;John;Q;Mr.;Jr." & vbCrLf & "ORG:Acme;Sales" & vbCrLf & "TITLE:Engineer" & vbCrLf &
+                "TEL;CELL:111" & vbCrLf & "TEL;CELL:222" & vbCrLf & "TEL;HOME:333" & vbCrLf &
+                "EMAIL;INTERNET:john@example.com" & vbCrLf & "URL:http://example.com" & vbCrLf &
+                "ADR;WORK:;;1 Main St;Town;;12345;Country" & vbCrLf & "BDAY:19840215" & vbCrLf &
+                "X-ANNIVERSARY:20050612" & vbCrLf & "X-NICKNAME:Johnny" & vbCrLf & "NOTE:Met at work",
+                "TEL;FAX:444" & vbCrLf & "TEL;PAGER:555" & vbCrLf & "TEL;CAR:666" & vbCrLf &
+                "EMAIL;INTERNET;WORK:jane@example.com" & vbCrLf & "X-ASSISTANT:Ann" & vbCrLf & "X-ASSISTANT-TEL:777")
+            Assert.Equal({"Excel file created"}, Messages)
+            Assert.Equal("Name", Sheet.Cell(1, 1).GetString())
+            Assert.Equal("Telephone", Sheet.Cell(1, 14).GetString())
+            Assert.Equal("Note", Sheet.Cell(2, 42).GetString())
+            Assert.Equal({"Doe", "John", "Q", "Mr.", "Jr."}, Enumerable.Range(1, 5).Select(Function(Column) Sheet.Cell(5, Column).GetString()))
+            Assert.Equal("Acme", Under(Sheet, "Company"))
+            Assert.Equal("Sales", Under(Sheet, "Department"))
+            Assert.Equal("Engineer", Under(Sheet, "Job Title"))
+            Assert.Equal("111 , 222 ", Under(Sheet, "Mobile"))
+            Assert.Equal("333 ", Under(Sheet, "Telephone Home"))
+            Assert.Equal("john@example.com", Under(Sheet, "Email"))
+            Assert.Equal("http://example.com", Under(Sheet, "URL"))
+            Assert.Equal(",,1 Main St,Town,,12345,Country", Under(Sheet, "Business Address Complete"))
+            Assert.Equal("15/02/1984", Under(Sheet, "Birthday"))
+            Assert.Equal("12/06/2005", Under(Sheet, "Anniversary"))
+            Assert.Equal("Johnny", Under(Sheet, "Nickname"))
+            Assert.Equal("Met at work", Under(Sheet, "Note"))
+            Assert.Equal("444", Under(Sheet, "FAX", 6))
+            Assert.Equal("555", Under(Sheet, "Pager", 6))
+            Assert.Equal("666", Under(Sheet, "Car Phone", 6))
+            Assert.Equal("jane@example.com", Under(Sheet, "Email Business", 6))
+            Assert.Equal("Ann", Under(Sheet, "Assistant Name", 6))
+            Assert.Equal("777", Under(Sheet, "Assistant Number", 6))
+            Assert.Equal("", Under(Sheet, "Last Name", 6))
+            Assert.True(Form.Button1.Enabled AndAlso Form.Button2.Enabled AndAlso Form.C_Note.Enabled)
+        End Using
+    End Sub
+End Class
