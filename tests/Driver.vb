@@ -16,6 +16,11 @@ Friend Module Driver
         Return Form
     End Function
 
+    ''' <summary>The detail boxes of the Select Details tab, Select All aside.</summary>
+    Friend Function DetailBoxes(ByVal Form As Form1) As List(Of CheckBox)
+        Return Form.TabPage2.Controls.OfType(Of GroupBox)().SelectMany(Function(Group) Group.Controls.OfType(Of CheckBox)()).ToList()
+    End Function
+
     Friend Sub Click(ByVal Button As Button, ByVal ParamArray Answers() As Action(Of Form))
         Dim Pending As New Queue(Of Action(Of Form))(Answers)
         Dim Answered As New HashSet(Of Form)

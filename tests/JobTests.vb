@@ -5,8 +5,7 @@ Public Class JobTests
         Using Form As Form1 = OpenForm()
             Assert.Equal("Free VCF to Excel xlsx Converter Version 2.1", Form.Text)
             Assert.Equal({"Select VCF Files", "Select Details"}, Form.TabControl1.TabPages.Cast(Of TabPage)().Select(Function(Page) Page.Text))
-            Assert.All(Form.TabPage2.Controls.OfType(Of GroupBox)().SelectMany(Function(Group) Group.Controls.OfType(Of CheckBox)()),
-                       Sub(Box) Assert.True(Box.Checked, Box.Name))
+            Assert.All(DetailBoxes(Form), Sub(Box) Assert.True(Box.Checked, Box.Name))
         End Using
     End Sub
 
@@ -64,5 +63,67 @@ Public Class JobTests
             Assert.Equal("", Under(Sheet, "Last Name", 6))
             Assert.True(Form.Button1.Enabled AndAlso Form.Button2.Enabled AndAlso Form.C_Note.Enabled)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub CancelAtSave_WritesNothingAndFreesTheButtons()
+        Using Form As Form1 = OpenForm()
+            Dim Folder As String = NewFolder()
+            Dim Card As String = Path.Combine(Folder, "a.vcf")
+            File.WriteAllText(Card, "N:Doe;John")
+            Click(Form.Button1, Choose(Card))
+            Click(Form.Button2, CancelDialog)
+            Assert.Equal({"Conversion Stopped"}, Messages)
+            Assert.Equal({Card}, Directory.GetFiles(Folder))
+            Assert.True(Form.Button1.Enabled AndAlso Form.Button2.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SelectAll_ClearsAndChecksEveryDetailBox()
+        Using Form As Form1 = OpenForm()
+            Form.C_Select_All.Checked = False
+            Assert.All(DetailBoxes(Form), Sub(Box) Assert.False(Box.Checked, Box.Name))
+            Form.C_Select_All.Checked = True
+            Assert.All(DetailBoxes(Form), Sub(Box) Assert.True(Box.Checked, Box.Name))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ClearedDetails_AreTakenOutOfTheSavedSheet()
+        Using Form As Form1 = OpenForm()
+            Form.C_Name.Checked = False
+            Form.C_Note.Checked = False
+            Dim Sheet = Convert(Form, "N:Doe;John" & vbCrLf & "ORG:Acme;Sales" & vbCrLf & "X-ANNIVERSARY:20050612" & vbCrLf & "NOTE:Hi")
+            Assert.Equal({"Company", "Department"}, {Sheet.Cell(2, 1).GetString(), Sheet.Cell(2, 2).GetString()})
+            Assert.Equal("Acme", Sheet.Cell(5, 1).GetString())
+            Assert.Equal({"Anniversary", "12/06/2005"}, {Sheet.Cell(2, 36).GetString(), Sheet.Cell(5, 36).GetString()})
+            Assert.Equal(36, Sheet.LastColumnUsed().ColumnNumber())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Link_StartsTheAddress()
+        ' Mono runs the address as a path under the working directory, so a stand-in browser waits there.
+        Dim Folder As String = NewFolder(), Opened As String = Path.Combine(Folder, "opened")
+        Dim Browser As String = Path.Combine(Folder, "http:", "www.sample-blog.example")
+        Directory.CreateDirectory(Path.GetDirectoryName(Browser))
+        File.WriteAllText(Browser, "#!/bin/sh" & vbLf & "touch '" & Opened & "'" & vbLf)
+        Process.Start("chmod", "+x '" & Browser & "'").WaitForExit()
+        Dim Before As String = Environment.CurrentDirectory
+        Environment.CurrentDirectory = Folder
+        Try
+            Using Form As Form1 = OpenForm()
+                Dim Clicked As MethodInfo = GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance)
+                Clicked.Invoke(Form.LinkLabel1, {New LinkLabelLinkClickedEventArgs(Form.LinkLabel1.Links(0))})
+            End Using
+        Finally
+            Environment.CurrentDirectory = Before
+        End Try
+        Dim Waited As Stopwatch = Stopwatch.StartNew()
+        While Not File.Exists(Opened) AndAlso Waited.ElapsedMilliseconds < 10000
+            Threading.Thread.Sleep(100)
+        End While
+        Assert.True(File.Exists(Opened))
     End Sub
 End Class
