@@ -3,8 +3,8 @@
 
 ''' <summary>
 ''' Drives Form1 as a user does: buttons are pressed with PerformClick, and while a click runs a timer
-''' answers each file dialog that opens with the next of the given answers and presses OK on each message
-''' box, keeping what it said.
+''' answers each file dialog that opens with the next of the given answers (cancelling any beyond them) and
+''' presses OK on each message box, keeping what it said.
 ''' </summary>
 Friend Module Driver
     Friend ReadOnly Messages As New List(Of String)
@@ -36,6 +36,8 @@ Friend Module Driver
                         Open.DialogResult = DialogResult.OK
                     ElseIf Pending.Count > 0 Then
                         Pending.Dequeue()(Open)
+                    Else
+                        CancelDialog(Open)
                     End If
                 Next
             End Sub
