@@ -64,21 +64,33 @@ Friend Module Driver
         Return Folder
     End Function
 
-    ''' <summary>
-    ''' Writes each card to its own .vcf file, picks them all with Select VCF files, then presses Create
-    ''' Excel File and saves as out.xlsx in the same folder. Returns the saved sheet.
-    ''' </summary>
-    Friend Function Convert(ByVal Form As Form1, ByVal ParamArray Cards() As String) As IXLWorksheet
+    ''' <summary>Writes each card to its own .vcf file in a new folder and returns their paths.</summary>
+    Friend Function WriteCards(ByVal ParamArray Cards() As String) As String()
         Dim Folder As String = NewFolder()
         Dim Files As New List(Of String)
         For Each Card As String In Cards
             Files.Add(Path.Combine(Folder, "card" & Files.Count & ".vcf"))
             File.WriteAllText(Files.Last(), "BEGIN:VCARD" & vbCrLf & "VERSION:2.1" & vbCrLf & Card & vbCrLf & "END:VCARD" & vbCrLf)
         Next
-        Click(Form.Button1, Choose(Files.ToArray()))
+        Return Files.ToArray()
+    End Function
+
+    ''' <summary>
+    ''' Picks the written cards with Select VCF files, then presses Create Excel File and saves as out.xlsx
+    ''' beside them. Returns the saved sheet.
+    ''' </summary>
+    Friend Function Convert(ByVal Form As Form1, ByVal ParamArray Cards() As String) As IXLWorksheet
+        Dim Files As String() = WriteCards(Cards)
+        Dim Folder As String = Path.GetDirectoryName(Files(0))
+        Click(Form.Button1, Choose(Files))
         Click(Form.Button2, Choose(Path.Combine(Folder, "out")))
         Return New XLWorkbook(Path.Combine(Folder, "out.xlsx")).Worksheet(1)
     End Function
+
+    ''' <summary>Clicks a check box, which turns it over as a user's click does.</summary>
+    Friend Sub Tick(ByVal Box As CheckBox)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Box, {EventArgs.Empty})
+    End Sub
 
     ''' <summary>The text in row Row under the column titled Title in row 2.</summary>
     Friend Function Under(ByVal Sheet As IXLWorksheet, ByVal Title As String, Optional ByVal Row As Integer = 5) As String

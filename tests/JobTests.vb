@@ -12,12 +12,9 @@ Public Class JobTests
     <Fact>
     Public Sub SelectVcfFiles_TakesSeveralAndCancelClearsTheChoice()
         Using Form As Form1 = OpenForm()
-            Dim Folder As String = NewFolder()
-            Dim First As String = Path.Combine(Folder, "a.vcf"), Second As String = Path.Combine(Folder, "b.vcf")
-            File.WriteAllText(First, "N:A")
-            File.WriteAllText(Second, "N:B")
-            Click(Form.Button1, Choose(First, Second))
-            Assert.Equal({First, Second}, Form.OpenFileDialog1.FileNames)
+            Dim Cards As String() = WriteCards("N:A", "N:B")
+            Click(Form.Button1, Choose(Cards))
+            Assert.Equal(Cards, Form.OpenFileDialog1.FileNames)
 
             Click(Form.Button1, CancelDialog)
             Click(Form.Button2)
@@ -68,13 +65,11 @@ Public Class JobTests
     <Fact>
     Public Sub CancelAtSave_WritesNothingAndFreesTheButtons()
         Using Form As Form1 = OpenForm()
-            Dim Folder As String = NewFolder()
-            Dim Card As String = Path.Combine(Folder, "a.vcf")
-            File.WriteAllText(Card, "N:Doe;John")
-            Click(Form.Button1, Choose(Card))
+            Dim Cards As String() = WriteCards("N:Doe;John")
+            Click(Form.Button1, Choose(Cards))
             Click(Form.Button2, CancelDialog)
             Assert.Equal({"Conversion Stopped"}, Messages)
-            Assert.Equal({Card}, Directory.GetFiles(Folder))
+            Assert.Equal(Cards, Directory.GetFiles(Path.GetDirectoryName(Cards(0))))
             Assert.True(Form.Button1.Enabled AndAlso Form.Button2.Enabled)
         End Using
     End Sub
@@ -82,9 +77,9 @@ Public Class JobTests
     <Fact>
     Public Sub SelectAll_ClearsAndChecksEveryDetailBox()
         Using Form As Form1 = OpenForm()
-            Form.C_Select_All.Checked = False
+            Tick(Form.C_Select_All)
             Assert.All(DetailBoxes(Form), Sub(Box) Assert.False(Box.Checked, Box.Name))
-            Form.C_Select_All.Checked = True
+            Tick(Form.C_Select_All)
             Assert.All(DetailBoxes(Form), Sub(Box) Assert.True(Box.Checked, Box.Name))
         End Using
     End Sub
@@ -92,8 +87,8 @@ Public Class JobTests
     <Fact>
     Public Sub ClearedDetails_AreTakenOutOfTheSavedSheet()
         Using Form As Form1 = OpenForm()
-            Form.C_Name.Checked = False
-            Form.C_Note.Checked = False
+            Tick(Form.C_Name)
+            Tick(Form.C_Note)
             Dim Sheet = Convert(Form, "N:Doe;John" & vbCrLf & "ORG:Acme;Sales" & vbCrLf & "X-ANNIVERSARY:20050612" & vbCrLf & "NOTE:Hi")
             Assert.Equal({"Company", "Department"}, {Sheet.Cell(2, 1).GetString(), Sheet.Cell(2, 2).GetString()})
             Assert.Equal("Acme", Sheet.Cell(5, 1).GetString())
