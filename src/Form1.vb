@@ -152,13 +152,24 @@ Public Class Form1
             CheckBox1.Enabled = False
             TextBox1.Text = OpenFileDialog1.FileNames.Length
             If OpenFileDialog1.FileNames.Length >= 1 And OpenFileDialog1.FileName <> "TRIAL" Then
-                For Temp3 = 0 To OpenFileDialog1.FileNames.Length - 1
-                    Files(Temp3) = OpenFileDialog1.FileNames.GetValue(Temp3)
-                    ' Row_C is shared with working and must be advanced before each call. Starting
-                    ' from 4, the first file writes row 5, so rows 3 and 4 stay empty.
-                    Row_C = Row_C + 1
-                    working(Files(Temp3))
-                Next
+                Try
+                    For Temp3 = 0 To OpenFileDialog1.FileNames.Length - 1
+                        Files(Temp3) = OpenFileDialog1.FileNames.GetValue(Temp3)
+                        ' Row_C is shared with working and must be advanced before each call. Starting
+                        ' from 4, the first file writes row 5, so rows 3 and 4 stay empty.
+                        Row_C = Row_C + 1
+                        working(Files(Temp3))
+                    Next
+                Catch
+                    ' A file that working cannot read stops the conversion: as on Cancel, the workbook
+                    ' is closed without saving and Excel is quit and released before the error goes on.
+                    xlWorkBook.Close(False)
+                    xlApp.Quit()
+                    releaseObject(xlApp)
+                    releaseObject(xlWorkBook)
+                    releaseObject(xlWorkSheet)
+                    Throw
+                End Try
             Else
                 MsgBox("Please Select the Files first")
             End If
@@ -372,13 +383,16 @@ Public Class Form1
             ' rows.
             Row_F.Rows.NumberFormat = "0"
 
-            ' Column letters here refer to the sheet after the deletions above. AN is the Birthday
-            ' column only when none of columns A to AM was removed.
-            Row_F = xlWorkSheet.Cells.Columns("AN")
-            Row_F.Rows.NumberFormat = "dd/MM/yyyy"
-            Dim Column_F As Microsoft.Office.Interop.Excel.Range
-            Column_F = xlWorkSheet.Cells.Columns("AN")
-            Column_F.Rows.NumberFormat = "dd/MM/yyyy"
+            ' The deletions above move Birthday left of AN whenever a column before it was removed,
+            ' so its column is found by its title in row 2. A cleared Birthday box leaves none.
+            Dim Birthday_Title As Microsoft.Office.Interop.Excel.Range = xlWorkSheet.Rows(2).Find("Birthday")
+            If Birthday_Title IsNot Nothing Then
+                Row_F = Birthday_Title.EntireColumn
+                Row_F.Rows.NumberFormat = "dd/MM/yyyy"
+                Dim Column_F As Microsoft.Office.Interop.Excel.Range
+                Column_F = Birthday_Title.EntireColumn
+                Column_F.Rows.NumberFormat = "dd/MM/yyyy"
+            End If
 
             'Excel Commands on Screen
 
@@ -445,7 +459,8 @@ Public Class Form1
         'Opens the Vcf Files and stores in the file and save vairable
         Dim File_Save As String
         Dim File_Selection As System.IO.StreamReader
-        File_Selection = New System.IO.StreamReader(File_Names)
+        ' The file is read whole and closed at once, so a line that throws below leaves no file open.
+        File_Selection = New System.IO.StreamReader(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(File_Names)))
         Dim Line_Temp As String
         Dim Day_Of_B As String
         Dim temp As Integer = 0
@@ -669,10 +684,16 @@ Public Class Form1
                                         XL_Organisation = XL_Organisation & Line_Not.Chars(Temp2)
                                     Next
                                 End If
+                                ' Only the first ';' divides the company from the department, so
+                                ' "ORG:Acme;Sales;East" gives "Acme" and "Sales;East".
+                                Exit For
                             End If
                         Next
-                        ' These cells are written for every ORG line. If no ';' was found, both
-                        ' values are empty.
+                        ' With no ';', as in "ORG:Acme", all after "ORG:" is the company.
+                        If Line_Not.Length > 3 And Line_Not.IndexOf(";") = -1 And C_Organization.Checked = True Then
+                            XL_Organisation = Line_Not.Remove(0, 4)
+                        End If
+                        ' These cells are written for every ORG line.
                         xlWorkSheet.Cells(Row_C, 6) = XL_Organisation
                         xlWorkSheet.Cells(Row_C, 7) = XL_Department
                     ElseIf First_LL = "T" Then
@@ -810,18 +831,18 @@ Public Class Form1
                     ElseIf First_LL = "E" Then
 
                         If Line_Not.Chars(1) = "M" Then
-                            ' The email test reads characters 14 and 15, so an EM line shorter
-                            ' than 16 characters throws here and stops the conversion.
+                            ' The email test reads characters 14 and 15 only on a line long enough
+                            ' to hold them, so a short "EMAIL:" line goes to the plain Email column.
                             If C_Email.Checked = True Then
                                 'If second Loop is = M looks for Email
-                                If Line_Not.Chars(14) = ";" And Line_Not.Chars(15) = "H" Then
+                                If Line_Not.Length > 15 AndAlso (Line_Not.Chars(14) = ";" And Line_Not.Chars(15) = "H") Then
                                     'Applies Email_H
                                     Dim Em_H As String
                                     ' "EMAIL;INTERNET;HOME:" and "EMAIL;INTERNET;WORK:" are both
                                     ' 20 characters long.
                                     Em_H = Line_Not.Remove(0, 20)
                                     xlWorkSheet.Cells(Row_C, 33) = Em_H
-                                ElseIf Line_Not.Chars(14) = ";" And Line_Not.Chars(15) = "W" Then
+                                ElseIf Line_Not.Length > 15 AndAlso (Line_Not.Chars(14) = ";" And Line_Not.Chars(15) = "W") Then
                                     'Applies Email_W
                                     Dim Em_W As String
                                     Em_W = Line_Not.Remove(0, 20)
@@ -829,9 +850,9 @@ Public Class Form1
                                 Else
                                     'Applies Email
                                     Dim Em_N As String
-                                    ' "EMAIL;INTERNET:" is 15 characters long. Any other EM line
-                                    ' also goes here.
-                                    Em_N = Line_Not.Remove(0, 15)
+                                    ' The address follows the first ':', after "EMAIL;INTERNET:" or
+                                    ' a plain "EMAIL:". Any other EM line also goes here.
+                                    Em_N = Line_Not.Remove(0, Line_Not.IndexOf(":") + 1)
                                     xlWorkSheet.Cells(Row_C, 32) = Em_N
                                 End If
                             End If
@@ -941,8 +962,8 @@ Public Class Form1
                                 Case Else
                                     Dim Address_H_Line As String
                                     ' Every A line other than the WORK type comes here and loses
-                                    ' its first 4 characters, the length of "ADR:".
-                                    Address_H_Line = Line_Not.Remove(0, 4)
+                                    ' all up to the first ':', so "ADR:" and "ADR;HOME:" both go.
+                                    Address_H_Line = Line_Not.Remove(0, Line_Not.IndexOf(":") + 1)
                                     'Looks for Spacebar
                                     Word_Temp = Address_H_Line  'Word after the Spacebar
                                     Dim Add_Home As String

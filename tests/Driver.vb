@@ -42,8 +42,11 @@ Friend Module Driver
                 Next
             End Sub
         Ticker.Start()
-        Button.PerformClick()
-        Ticker.Dispose()
+        Try
+            Button.PerformClick()
+        Finally
+            Ticker.Dispose()
+        End Try
         Assert.Empty(Pending)
     End Sub
 

@@ -59,6 +59,12 @@ Public Class JobTests
             Assert.Equal("777", Under(Sheet, "Assistant Number", 6))
             Assert.Equal("", Under(Sheet, "Last Name", 6))
             Assert.True(Form.Button1.Enabled AndAlso Form.Button2.Enabled AndAlso Form.C_Note.Enabled)
+
+            ' A card that working cannot read stops the conversion and leaves its file free.
+            Dim Cards As String() = WriteCards("BDAY:1984")
+            Click(Form.Button1, Choose(Cards))
+            Assert.ThrowsAny(Of IndexOutOfRangeException)(Sub() Click(Form.Button2, Choose(Path.Combine(Path.GetDirectoryName(Cards(0)), "out"))))
+            File.Open(Cards(0), FileMode.Open, FileAccess.ReadWrite, FileShare.None).Dispose()
         End Using
     End Sub
 
@@ -89,10 +95,12 @@ Public Class JobTests
         Using Form As Form1 = OpenForm()
             Tick(Form.C_Name)
             Tick(Form.C_Note)
-            Dim Sheet = Convert(Form, "N:Doe;John" & vbCrLf & "ORG:Acme;Sales" & vbCrLf & "X-ANNIVERSARY:20050612" & vbCrLf & "NOTE:Hi")
+            Dim Sheet = Convert(Form, "N:Doe;John" & vbCrLf & "ORG:Acme;Sales" & vbCrLf & "BDAY:19840215" & vbCrLf & "X-ANNIVERSARY:20050612" & vbCrLf & "NOTE:Hi")
             Assert.Equal({"Company", "Department"}, {Sheet.Cell(2, 1).GetString(), Sheet.Cell(2, 2).GetString()})
             Assert.Equal("Acme", Sheet.Cell(5, 1).GetString())
             Assert.Equal({"Anniversary", "12/06/2005"}, {Sheet.Cell(2, 36).GetString(), Sheet.Cell(5, 36).GetString()})
+            ' The date format follows Birthday to where the deletions moved it.
+            Assert.Equal({"Birthday", "dd/MM/yyyy"}, {Sheet.Cell(2, 35).GetString(), Sheet.Column(35).Style.NumberFormat.Format})
             Assert.Equal(36, Sheet.LastColumnUsed().ColumnNumber())
         End Using
     End Sub

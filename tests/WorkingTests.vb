@@ -21,11 +21,12 @@ Public Class WorkingTests
         Using Form As Form1 = OpenForm()
             Dim Sheet = Convert(Form, String.Join(vbCrLf,
                 "EMAIL;INTERNET;HOME:h@example.com", "URL;HOME:http://home.example", "URL;WORK:http://work.example",
-                "X-SIP;VOIP:sip:a", "X-SIP;VOIP;HOME:sip:h", "X-SIP;VOIP;WORK:sip:w", "X-SIP;SWIS:sip:s"))
+                "X-SIP;VOIP:sip:a", "X-SIP;VOIP;HOME:sip:h", "X-SIP;VOIP;WORK:sip:w", "X-SIP;SWIS:sip:s"), "EMAIL:a@b.co")
             Assert.Equal("h@example.com", Under(Sheet, "Email Home"))
             Assert.Equal({"", "http://home.example", "http://work.example"}, {Under(Sheet, "URL"), Under(Sheet, "URL Home"), Under(Sheet, "URL Business")})
             Assert.Equal({"sip:a", "sip:h", "sip:w"}, {Under(Sheet, "Internet Telephone"), Under(Sheet, "Internet Telephone Home"), Under(Sheet, "Internet Telephone Business")})
             Assert.Equal("sip:s", Under(Sheet, "Share Video"))
+            Assert.Equal("a@b.co", Under(Sheet, "Email", 6))
         End Using
     End Sub
 
@@ -33,11 +34,13 @@ Public Class WorkingTests
     Public Sub OrganizationFamilyAndAddress_AreSplitIntoTheirParts()
         Using Form As Form1 = OpenForm()
             Dim Sheet = Convert(Form, String.Join(vbCrLf,
-                "ORG:;Sales", "X-SPOUSE:Jane", "X-CHILDREN:Tim", "ADR:;;2 High St;City;;999;Land", "ADR;WORK:PO;Ext"))
+                "ORG:;Sales", "X-SPOUSE:Jane", "X-CHILDREN:Tim", "ADR:;;2 High St;City;;999;Land", "ADR;WORK:PO;Ext"),
+                "ORG:Acme" & vbCrLf & "ADR;HOME:;;3 Low St;Town;;888;Isle")
             Assert.Equal({"", "Sales"}, {Under(Sheet, "Company"), Under(Sheet, "Department")})
             Assert.Equal({"Jane", "Tim"}, {Under(Sheet, "Spouse Name"), Under(Sheet, "Children Name")})
             Assert.Equal(",,2 High St,City,,999,Land", Under(Sheet, "Home Address Complete"))
             Assert.Equal("PO,Ext,,,,,", Under(Sheet, "Business Address Complete"))
+            Assert.Equal({"Acme", ",,3 Low St,Town,,888,Isle"}, {Under(Sheet, "Company", 6), Under(Sheet, "Home Address Complete", 6)})
         End Using
     End Sub
 End Class

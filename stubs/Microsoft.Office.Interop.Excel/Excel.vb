@@ -65,6 +65,13 @@ Public Class Worksheet
         End Get
     End Property
 
+    ''' <summary>Every row of the sheet: Rows(2) gives one by its number.</summary>
+    Public ReadOnly Property Rows As Range
+        Get
+            Return New Range(Sheet.AsRange(), "Rows")
+        End Get
+    End Property
+
     Public Sub SaveAs(ByVal Filename As String)
         Sheet.Workbook.SaveAs(Filename)
     End Sub
@@ -82,11 +89,14 @@ Public Class Range
 
     ''' <summary>
     ''' A cell by row and column, counted from the range's top left; with one argument, a column by its
-    ''' letter. Assigning to a cell stores the text given.
+    ''' letter, or a row by its number where the range is seen as its rows. Assigning to a cell stores
+    ''' the text given.
     ''' </summary>
     Default Public Property Item(ByVal RowIndex As Object, Optional ByVal ColumnIndex As Object = Nothing) As Object
         Get
-            If ColumnIndex Is Nothing Then
+            If ColumnIndex Is Nothing And Part = "Rows" Then
+                Return New Range(Area.Row(CInt(RowIndex)).AsRange())
+            ElseIf ColumnIndex Is Nothing Then
                 Return New Range(Area.Column(CStr(RowIndex)).AsRange())
             End If
             Return New Range(Area.Cell(CInt(RowIndex), CInt(ColumnIndex)).AsRange())
@@ -138,6 +148,14 @@ Public Class Range
             Style.NumberFormat.Format = CStr(value)
         End Set
     End Property
+
+    ''' <summary>The first cell of the range whose text holds What, in any case, or Nothing where none does.</summary>
+    Public Function Find(ByVal What As Object) As Range
+        For Each Cell As IXLCell In Area.CellsUsed()
+            If Cell.GetString().IndexOf(CStr(What), StringComparison.OrdinalIgnoreCase) >= 0 Then Return New Range(Cell.AsRange())
+        Next
+        Return Nothing
+    End Function
 
     Public Sub [Select]()
         Area.Select()
