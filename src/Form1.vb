@@ -726,10 +726,10 @@ Public Class Form1
                                                 xlWorkSheet.Cells(Row_C, 19) = XL_Mobile_W.Remove(XL_Mobile_W.Length - 2, 2)
                                             Case Else
                                                 Dim Mob_I As String
-                                                ' "TEL;CELL:" is 9 characters long. Any CEL line
-                                                ' without a home or work tag lands in the plain
-                                                ' Mobile column.
-                                                Mob_I = Line_Not.Remove(0, 9)
+                                                ' Any CEL line without a home or work tag lands in
+                                                ' the plain Mobile column. All up to the first ':'
+                                                ' goes, as in "TEL;CELL:" or "TEL;CELL;VOICE:".
+                                                Mob_I = Line_Not.Remove(0, Line_Not.IndexOf(":") + 1)
                                                 XL_Mobile = XL_Mobile & Mob_I & " , "
                                                 xlWorkSheet.Cells(Row_C, 17) = XL_Mobile.Remove(XL_Mobile.Length - 2, 2)
                                         End Select
@@ -738,16 +738,17 @@ Public Class Form1
                                     'Case HOM
                                     If C_Telephone.Checked = True Then
                                         Dim N_CH_T As String
-                                        ' "TEL;HOME:" is 9 characters long. Home and work numbers
-                                        ' both follow the Telephone box and add up like mobiles.
-                                        N_CH_T = Line_Not.Remove(0, 9)
+                                        ' All up to the first ':' goes, as in "TEL;HOME:" or
+                                        ' "TEL;HOME;VOICE:". Home and work numbers both follow
+                                        ' the Telephone box and add up like mobiles.
+                                        N_CH_T = Line_Not.Remove(0, Line_Not.IndexOf(":") + 1)
                                         XL_Telephone_H = XL_Telephone_H & N_CH_T & " , "
                                         xlWorkSheet.Cells(Row_C, 15) = XL_Telephone_H.Remove(XL_Telephone_H.Length - 2, 2)
                                     End If
                                 Case "WOR"
                                     If C_Telephone.Checked = True Then
                                         Dim N_CH_T As String
-                                        N_CH_T = Line_Not.Remove(0, 9)
+                                        N_CH_T = Line_Not.Remove(0, Line_Not.IndexOf(":") + 1)
                                         XL_Telephone_W = XL_Telephone_W & N_CH_T & " , "
                                         xlWorkSheet.Cells(Row_C, 16) = XL_Telephone_W.Remove(XL_Telephone_W.Length - 2, 2)
                                     End If
@@ -810,8 +811,9 @@ Public Class Form1
                                     If C_Telephone.Checked = True Then
                                         Dim N_CH_T As String
                                         ' Any TE line whose type matches none of the cases above
-                                        ' loses only its first 4 characters, the length of "TEL:".
-                                        N_CH_T = Line_Not.Remove(0, 4)
+                                        ' loses all up to the first ':', as in "TEL:" or
+                                        ' "TEL;VOICE:".
+                                        N_CH_T = Line_Not.Remove(0, Line_Not.IndexOf(":") + 1)
                                         Xl_Telephone = Xl_Telephone & N_CH_T & " , "
                                         xlWorkSheet.Cells(Row_C, 14) = Xl_Telephone.Remove(Xl_Telephone.Length - 2, 2)
                                     End If
@@ -1032,7 +1034,9 @@ Public Class Form1
                         If Line_Not.Chars(1) = "D" And C_Birthday.Checked = True Then
                             ' BDAY is read as year at 5 to 8, month at 9 and 10, day at 11 and 12,
                             ' and rebuilt as day/month/year. "BDAY:19840215" becomes "15/02/1984".
+                            ' The dashes of "BDAY:1984-02-15" are dropped first to give that form.
                             ' The line needs at least 13 characters or Chars throws.
+                            Line_Not = Line_Not.Replace("-", "")
                             Dim Birthday_Vcf_1 As String() = New String(9) {}
                             Birthday_Vcf_1(0) = Line_Not.Chars(11)
                             Birthday_Vcf_1(1) = Line_Not.Chars(12)
@@ -1079,7 +1083,9 @@ Public Class Form1
                                     ' The anniversary date starts after the 14-character
                                     ' "X-ANNIVERSARY:". Year is at 14 to 17, month 18 and 19, day
                                     ' 20 and 21. "X-ANNIVERSARY:20050612" becomes "12/06/2005".
+                                    ' The dashes of a date such as "2005-06-12" are dropped first.
                                     ' The line needs at least 22 characters.
+                                    Line_Not = "X-ANNIVERSARY:" & Line_Not.Remove(0, 14).Replace("-", "")
                                     X_A_1(0) = Line_Not.Chars(20)
                                     X_A_1(1) = Line_Not.Chars(21)
                                     X_A_1(2) = "/"

@@ -95,12 +95,12 @@ Public Class JobTests
         Using Form As Form1 = OpenForm()
             Tick(Form.C_Name)
             Tick(Form.C_Note)
-            Dim Sheet = Convert(Form, "N:Doe;John" & vbCrLf & "ORG:Acme;Sales" & vbCrLf & "BDAY:19840215" & vbCrLf & "X-ANNIVERSARY:20050612" & vbCrLf & "NOTE:Hi")
+            Dim Sheet = Convert(Form, "N:Doe;John" & vbCrLf & "ORG:Acme;Sales" & vbCrLf & "BDAY:1984-02-15" & vbCrLf & "X-ANNIVERSARY:2005-06-12" & vbCrLf & "NOTE:Hi")
             Assert.Equal({"Company", "Department"}, {Sheet.Cell(2, 1).GetString(), Sheet.Cell(2, 2).GetString()})
             Assert.Equal("Acme", Sheet.Cell(5, 1).GetString())
             Assert.Equal({"Anniversary", "12/06/2005"}, {Sheet.Cell(2, 36).GetString(), Sheet.Cell(5, 36).GetString()})
             ' The date format follows Birthday to where the deletions moved it.
-            Assert.Equal({"Birthday", "dd/MM/yyyy"}, {Sheet.Cell(2, 35).GetString(), Sheet.Column(35).Style.NumberFormat.Format})
+            Assert.Equal({"Birthday", "15/02/1984", "dd/MM/yyyy"}, {Sheet.Cell(2, 35).GetString(), Sheet.Cell(5, 35).GetString(), Sheet.Column(35).Style.NumberFormat.Format})
             Assert.Equal(36, Sheet.LastColumnUsed().ColumnNumber())
         End Using
     End Sub

@@ -5,7 +5,8 @@ Public Class WorkingTests
         Using Form As Form1 = OpenForm()
             Dim Sheet = Convert(Form, String.Join(vbCrLf,
                 "TEL;CELL;HOME:101", "TEL;CELL;HOME:102", "TEL;CELL;WORK:103", "TEL;WORK:104", "TEL:105",
-                "TEL;VIDEO:106", "TEL;VIDEO;HOME:107", "TEL;VIDEO;WORK:108", "TEL;FAX;HOME:109", "TEL;FAX;WORK:110"))
+                "TEL;VIDEO:106", "TEL;VIDEO;HOME:107", "TEL;VIDEO;WORK:108", "TEL;FAX;HOME:109", "TEL;FAX;WORK:110"),
+                String.Join(vbCrLf, "TEL;VOICE:201", "TEL;HOME;VOICE:202", "TEL;CELL;VOICE:203"))
             Assert.Equal("101 , 102 ", Under(Sheet, "Mobile Home"))
             Assert.Equal("103 ", Under(Sheet, "Mobile Business"))
             Assert.Equal("104 ", Under(Sheet, "Telephone Business"))
@@ -13,6 +14,7 @@ Public Class WorkingTests
             Assert.Equal({"106", "107", "108"}, {Under(Sheet, "Video Call"), Under(Sheet, "Video Call Home"), Under(Sheet, "Video Call Business")})
             Assert.Equal({"109", "110"}, {Under(Sheet, "FAX Home"), Under(Sheet, "FAX Business")})
             Assert.Equal("", Under(Sheet, "Mobile"))
+            Assert.Equal({"201 ", "202 ", "203 "}, {Under(Sheet, "Telephone", 6), Under(Sheet, "Telephone Home", 6), Under(Sheet, "Mobile", 6)})
         End Using
     End Sub
 
