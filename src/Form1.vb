@@ -893,8 +893,8 @@ Public Class Form1
                             Select Case SubStr
                                 Case "WOR"
                                     Dim Address_H_Line As String
-                                    ' "ADR;WORK:" is 9 characters long.
-                                    Address_H_Line = Line_Not.Remove(0, 9)
+                                    ' All up to the first ':' goes, as in "ADR;WORK:" or "ADR;WORK;PREF:".
+                                    Address_H_Line = Line_Not.Remove(0, Line_Not.IndexOf(":") + 1)
                                     'Looks for Spacebar
                                     Word_Temp = Address_H_Line  'Word after the Spacebar
                                     Dim Add_Business As String

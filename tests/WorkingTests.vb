@@ -37,12 +37,13 @@ Public Class WorkingTests
         Using Form As Form1 = OpenForm()
             Dim Sheet = Convert(Form, String.Join(vbCrLf,
                 "ORG:;Sales", "X-SPOUSE:Jane", "X-CHILDREN:Tim", "ADR:;;2 High St;City;;999;Land", "ADR;WORK:PO;Ext"),
-                "ORG:Acme" & vbCrLf & "ADR;HOME:;;3 Low St;Town;;888;Isle")
+                String.Join(vbCrLf, "ORG:Acme", "ADR;HOME:;;3 Low St;Town;;888;Isle", "ADR;WORK;PREF:;;4 Mill Rd;Town;;777;Isle"))
             Assert.Equal({"", "Sales"}, {Under(Sheet, "Company"), Under(Sheet, "Department")})
             Assert.Equal({"Jane", "Tim"}, {Under(Sheet, "Spouse Name"), Under(Sheet, "Children Name")})
             Assert.Equal(",,2 High St,City,,999,Land", Under(Sheet, "Home Address Complete"))
             Assert.Equal("PO,Ext,,,,,", Under(Sheet, "Business Address Complete"))
-            Assert.Equal({"Acme", ",,3 Low St,Town,,888,Isle"}, {Under(Sheet, "Company", 6), Under(Sheet, "Home Address Complete", 6)})
+            Assert.Equal({"Acme", ",,3 Low St,Town,,888,Isle", ",,4 Mill Rd,Town,,777,Isle"},
+                {Under(Sheet, "Company", 6), Under(Sheet, "Home Address Complete", 6), Under(Sheet, "Business Address Complete", 6)})
         End Using
     End Sub
 End Class
