@@ -1,7 +1,6 @@
 ' Stand-in for Excel's automation objects (Microsoft.Office.Interop.Excel). Excel cannot run here and
 ' there is no COM, so these classes hold only the members that Form1 calls, in the forms it calls them,
 ' and hand the work on to ClosedXML, which reads and writes the .xlsx itself.
-Imports ClosedXML.Excel
 
 Public Class Application
     Public ReadOnly Property Workbooks As New Workbooks
@@ -61,14 +60,14 @@ Public Class Worksheet
     ''' <summary>Every column of the sheet: Columns("AP") gives one by its letter.</summary>
     Public ReadOnly Property Columns As Range
         Get
-            Return New Range(Sheet.AsRange(), "Columns")
+            Return Cells.Columns
         End Get
     End Property
 
     ''' <summary>Every row of the sheet: Rows(2) gives one by its number.</summary>
     Public ReadOnly Property Rows As Range
         Get
-            Return New Range(Sheet.AsRange(), "Rows")
+            Return Cells.Rows
         End Get
     End Property
 
