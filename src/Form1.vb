@@ -535,7 +535,6 @@ Public Class Form1
         Dim XL_Anniversary As String
         Dim LL_2 As String
         Dim Split_AWD() As String = New String(10) {}
-        Dim Line_Not2_Last As String
         Dim Line_Not As String
         Dim Line_Length As Integer
         Dim SubStr As String
@@ -545,7 +544,7 @@ Public Class Form1
         ' Peek returns -1 only at end of file, so every line, including the last, is read.
         While (File_Selection.Peek() <> -1) 'Loop untill File is Empty
             'Process on reading each line.
-            Line_Not = CType(File_Selection.ReadLine(), String)
+            Line_Not = File_Selection.ReadLine()
             ' Lines of 0 or 1 characters are skipped, so Chars(0) and Chars(1) below always exist.
             If Line_Not.Length > 1 Then
 
@@ -596,7 +595,6 @@ Public Class Form1
                 Else
                     SubStr2 = "     "
                 End If
-                Line_Not2_Last = Line_Not.Remove(0, 2)
                 If Line_Not.Length > 1 Then
                     If First_LL = "N" Then
                         'Looks for N
