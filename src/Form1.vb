@@ -457,65 +457,30 @@ Public Class Form1
     ''' </summary>
     Private Sub working(ByVal File_Names As String)
         'Opens the Vcf Files and stores in the file and save vairable
-        Dim File_Save As String
         Dim File_Selection As System.IO.StreamReader
         ' The file is read whole and closed at once, so a line that throws below leaves no file open.
         File_Selection = New System.IO.StreamReader(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(File_Names)))
-        Dim Line_Temp As String
-        Dim Day_Of_B As String
         Dim temp As Integer = 0
-        Dim Anniversary_B As String
-        Dim Name_Split As String
-        Dim Name As String
         Dim Temp2 As Integer = 0
-        Dim N_T As String
-        Dim Line_Not2 As String
         Dim First_LL As Char
-        Dim First_Line As String
         Dim XL_Last_Name As String
         Dim XL_First_Name As String
         Dim XL_Middle_Name As String
         Dim XL_Title_Name As String
         Dim XL_Suffix_Name As String
-        Dim O_H As String
-        Dim O_W As String
         Dim XL_Home_Address As String
         Dim XL_Business_Address As String
-        Dim LL As Char
         Dim Second_LL As Char
         Dim SubStr2 As String
         Dim XL_Organisation As String
         Dim XL_Department As String
         Dim XL_Job As String
-        Dim XL_Nick As String
-        Dim XL_Spouse As String
-        Dim XL_Children As String
-        Dim XL_Assistant_Name As String
         Dim Xl_Telephone As String
         Dim XL_Telephone_H As String
         Dim XL_Telephone_W As String
         Dim XL_Mobile_H As String
         Dim XL_Mobile_W As String
         Dim XL_Mobile As String
-        Dim XL_Video As String
-        Dim XL_Video_H As String
-        Dim XL_Video_W As String
-        Dim XL_Share_Call As String
-        Dim XL_IM_H As String
-        Dim XL_IM_W As String
-        Dim XL_Pager As String
-        Dim XL_FAX As String
-        Dim XL_FAX_H As String
-        Dim XL_FAX_W As String
-        Dim XL_Car_Phone As String
-        Dim XL_Internet_Telephone_H As String
-        Dim XL_Internet_Telephone_W As String
-        Dim XL_Email As String
-        Dim XL_Email_H As String
-        Dim XL_Email_W As String
-        Dim XL_URL As String
-        Dim XL_URL_H As String
-        Dim XL_URL_W As String
         Dim Birthday As String
         Dim Word_Temp As String
         Dim Word_Temp1 As String
@@ -533,14 +498,9 @@ Public Class Form1
         Dim Word_Temp6_B As String
         Dim Word_Temp7_B As String
         Dim XL_Anniversary As String
-        Dim LL_2 As String
-        Dim Split_AWD() As String = New String(10) {}
         Dim Line_Not As String
-        Dim Line_Length As Integer
         Dim SubStr As String
         Dim SubStr_S As String
-        Dim Counter_Mobile As String
-        Dim Counter_Telephone As String
         ' Peek returns -1 only at end of file, so every line, including the last, is read.
         While (File_Selection.Peek() <> -1) 'Loop untill File is Empty
             'Process on reading each line.
@@ -895,7 +855,6 @@ Public Class Form1
                                     Address_H_Line = Line_Not.Remove(0, Line_Not.IndexOf(":") + 1)
                                     'Looks for Spacebar
                                     Word_Temp = Address_H_Line  'Word after the Spacebar
-                                    Dim Add_Business As String
                                     'Splits the word between SB
                                     'and print on screen each word
                                     Dim Add_WB() As String
@@ -966,7 +925,6 @@ Public Class Form1
                                     Address_H_Line = Line_Not.Remove(0, Line_Not.IndexOf(":") + 1)
                                     'Looks for Spacebar
                                     Word_Temp = Address_H_Line  'Word after the Spacebar
-                                    Dim Add_Home As String
                                     'Splits the word between SB
                                     'and print on screen each word
                                     Dim Add_HB() As String
