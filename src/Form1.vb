@@ -455,11 +455,11 @@ Public Class Form1
     ''' and the organization text start empty for each file, because they are local here. Lines are
     ''' matched by fixed character positions, not by parsing property names.
     ''' </summary>
-    Private Sub working(ByVal File_Names As String)
+    Private Sub working(ByVal File_Name As String)
         'Opens the Vcf Files and stores in the file and save vairable
         Dim File_Selection As System.IO.StreamReader
         ' The file is read whole and closed at once, so a line that throws below leaves no file open.
-        File_Selection = New System.IO.StreamReader(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(File_Names)))
+        File_Selection = New System.IO.StreamReader(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(File_Name)))
         Dim temp As Integer = 0
         Dim Temp2 As Integer = 0
         Dim First_LL As Char
@@ -850,11 +850,11 @@ Public Class Form1
                         If C_Address.Checked = True Then
                             Select Case SubStr
                                 Case "WOR"
-                                    Dim Address_H_Line As String
+                                    Dim Address_B_Line As String
                                     ' All up to the first ':' goes, as in "ADR;WORK:" or "ADR;WORK;PREF:".
-                                    Address_H_Line = Line_Not.Remove(0, Line_Not.IndexOf(":") + 1)
+                                    Address_B_Line = Line_Not.Remove(0, Line_Not.IndexOf(":") + 1)
                                     'Looks for Spacebar
-                                    Word_Temp = Address_H_Line  'Word after the Spacebar
+                                    Word_Temp = Address_B_Line  'Word after the Spacebar
                                     'Splits the word between SB
                                     'and print on screen each word
                                     Dim Add_WB() As String
