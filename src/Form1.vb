@@ -456,7 +456,7 @@ Public Class Form1
     ''' matched by fixed character positions, not by parsing property names.
     ''' </summary>
     Private Sub working(ByVal File_Name As String)
-        'Opens the Vcf Files and stores in the file and save vairable
+        'Opens the Vcf File and stores it in the file variable
         Dim File_Selection As System.IO.StreamReader
         ' The file is read whole and closed at once, so a line that throws below leaves no file open.
         File_Selection = New System.IO.StreamReader(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(File_Name)))
